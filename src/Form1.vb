@@ -28,61 +28,61 @@ Public Class Form1
             ' Full paths are listed because deletion and the saved log both use the list text as
             ' the file path.
             For Each foundFile As String In My.Computer.FileSystem.GetFiles(TextBox1.Text, Microsoft.VisualBasic.FileIO.SearchOption.SearchAllSubDirectories)
-                If (System.IO.Path.GetExtension(foundFile) = ".txt") Then
+                If (System.IO.Path.GetExtension(foundFile).Equals(".txt", StringComparison.OrdinalIgnoreCase)) Then
                     lb.Items.Add(foundFile)
                 End If
-                If (System.IO.Path.GetExtension(foundFile) = ".rtf") Then
+                If (System.IO.Path.GetExtension(foundFile).Equals(".rtf", StringComparison.OrdinalIgnoreCase)) Then
                     lb.Items.Add(foundFile)
                 End If
-                If (System.IO.Path.GetExtension(foundFile) = ".jpg") Then
+                If (System.IO.Path.GetExtension(foundFile).Equals(".jpg", StringComparison.OrdinalIgnoreCase)) Then
                     lb.Items.Add(foundFile)
                 End If
-                If (System.IO.Path.GetExtension(foundFile) = ".png") Then
+                If (System.IO.Path.GetExtension(foundFile).Equals(".png", StringComparison.OrdinalIgnoreCase)) Then
                     lb.Items.Add(foundFile)
                 End If
-                If (System.IO.Path.GetExtension(foundFile) = ".bak") Then
+                If (System.IO.Path.GetExtension(foundFile).Equals(".bak", StringComparison.OrdinalIgnoreCase)) Then
                     lb.Items.Add(foundFile)
                 End If
-                If (System.IO.Path.GetExtension(foundFile) = ".bmp") Then
+                If (System.IO.Path.GetExtension(foundFile).Equals(".bmp", StringComparison.OrdinalIgnoreCase)) Then
                     lb.Items.Add(foundFile)
                 End If
-                If (System.IO.Path.GetExtension(foundFile) = ".ico") Then
+                If (System.IO.Path.GetExtension(foundFile).Equals(".ico", StringComparison.OrdinalIgnoreCase)) Then
                     lb.Items.Add(foundFile)
                 End If
-                If (System.IO.Path.GetExtension(foundFile) = ".icns") Then
+                If (System.IO.Path.GetExtension(foundFile).Equals(".icns", StringComparison.OrdinalIgnoreCase)) Then
                     lb.Items.Add(foundFile)
                 End If
-                If (System.IO.Path.GetExtension(foundFile) = ".tmp") Then
+                If (System.IO.Path.GetExtension(foundFile).Equals(".tmp", StringComparison.OrdinalIgnoreCase)) Then
                     lb.Items.Add(foundFile)
                 End If
                 ' Matched by whole file name, since its extension alone is ".db"; no file can
                 ' match two of these tests, so each is listed at most once.
-                If (System.IO.Path.GetFileName(foundFile) = "Thumbs.db") Then
+                If (System.IO.Path.GetFileName(foundFile).Equals("Thumbs.db", StringComparison.OrdinalIgnoreCase)) Then
                     lb.Items.Add(foundFile)
                 End If
-                If (System.IO.Path.GetExtension(foundFile) = ".doc") Then
+                If (System.IO.Path.GetExtension(foundFile).Equals(".doc", StringComparison.OrdinalIgnoreCase)) Then
                     lb.Items.Add(foundFile)
                 End If
-                If (System.IO.Path.GetExtension(foundFile) = ".docx") Then
+                If (System.IO.Path.GetExtension(foundFile).Equals(".docx", StringComparison.OrdinalIgnoreCase)) Then
                     lb.Items.Add(foundFile)
                 End If
-                If (System.IO.Path.GetExtension(foundFile) = ".gif") Then
+                If (System.IO.Path.GetExtension(foundFile).Equals(".gif", StringComparison.OrdinalIgnoreCase)) Then
                     lb.Items.Add(foundFile)
                 End If
-                If (System.IO.Path.GetExtension(foundFile) = ".Sims2Pack") Then
+                If (System.IO.Path.GetExtension(foundFile).Equals(".Sims2Pack", StringComparison.OrdinalIgnoreCase)) Then
                     lb.Items.Add(foundFile)
                 End If
-                If (System.IO.Path.GetExtension(foundFile) = ".Sims3Pack") Then
+                If (System.IO.Path.GetExtension(foundFile).Equals(".Sims3Pack", StringComparison.OrdinalIgnoreCase)) Then
                     lb.Items.Add(foundFile)
                 End If
 
                 ' The box reads "Exclude Archives" and starts checked, so .zip and .rar are listed
                 ' only after the user unchecks it.
                 If (archives.Checked = False) Then
-                    If (System.IO.Path.GetExtension(foundFile) = ".zip") Then
+                    If (System.IO.Path.GetExtension(foundFile).Equals(".zip", StringComparison.OrdinalIgnoreCase)) Then
                         lb.Items.Add(foundFile)
                     End If
-                    If (System.IO.Path.GetExtension(foundFile) = ".rar") Then
+                    If (System.IO.Path.GetExtension(foundFile).Equals(".rar", StringComparison.OrdinalIgnoreCase)) Then
                         lb.Items.Add(foundFile)
                     End If
                 End If
@@ -133,8 +133,7 @@ Public Class Form1
             ElseIf item.GetType() Is GetType(String) Then
                 Dim filez As New System.IO.FileInfo(item.ToString)
                 ' From here to the end of the procedure errors are ignored, so a file that cannot
-                ' be deleted is skipped silently and its entry is still removed from the list
-                ' below.
+                ' be deleted is skipped here and its entry stays listed below.
                 On Error Resume Next
                 filez.Delete()
             End If
@@ -144,7 +143,11 @@ Public Class Form1
         ' none remain; removing inside a For Each over CheckedItems would change the collection
         ' while it is being enumerated.
         While lb.CheckedItems.Count > 0
-            lb.Items.Remove(lb.CheckedItems(0))
+            If File.Exists(lb.CheckedItems(0).ToString) Then
+                lb.SetItemChecked(lb.Items.IndexOf(lb.CheckedItems(0)), False)
+            Else
+                lb.Items.Remove(lb.CheckedItems(0))
+            End If
         End While
         ' Setting this to False raises CheckedChanged, which unchecks every remaining item.
         CheckBox1.Checked = False
@@ -161,6 +164,7 @@ Public Class Form1
         End With
         save.Enabled = False
         clear.Enabled = False
+        Button1.Enabled = False
     End Sub
 
 
@@ -204,5 +208,6 @@ Public Class Form1
         lb.Items.Clear()
         clear.Enabled = False
         save.Enabled = False
+        Button1.Enabled = False
     End Sub
 End Class

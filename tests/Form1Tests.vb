@@ -209,9 +209,10 @@ Public Class Form1Tests
     <Fact>
     Public Sub ScanMatchesEveryJunkExtensionAndThumbsDbByWholeName()
         Dim junk = Make(downloads, "a.txt", "a.rtf", "a.jpg", "a.png", "a.bak", "a.bmp", "a.ico", "a.icns", "a.tmp",
-                        "Thumbs.db", "a.doc", "a.docx", "a.gif", "a.Sims2Pack", "a.Sims3Pack")
+                        "Thumbs.db", "a.doc", "a.docx", "a.gif", "a.Sims2Pack", "a.Sims3Pack", "b.TXT", "b.Jpg", "b.sims2pack")
+        Dim thumbs = Make(IO.Path.Combine(downloads, "sub"), "THUMBS.DB")
         Make(downloads, "Other.db", "a.package", "a.zip")
 
-        Assert.Equal(junk.OrderBy(Function(path) path), Scan())
+        Assert.Equal(junk.Concat(thumbs).OrderBy(Function(path) path), Scan())
     End Sub
 End Class
