@@ -158,7 +158,7 @@ Public Class Form1
     End Sub
 
 
-    Private Sub ToolStripButton2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles clear.Click
+    Private Sub clear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles clear.Click
         With lb
             .Items.Clear()
         End With
@@ -168,7 +168,7 @@ Public Class Form1
     End Sub
 
 
-    Private Sub ToolStripButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles save.Click
+    Private Sub save_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles save.Click
 
         Dim savefile As New SaveFileDialog
         savefile.Filter = "txt files (*.txt)|*.txt"
